@@ -1,0 +1,108 @@
+Imports System.Drawing.Drawing2D
+Imports System.Drawing.Imaging
+Imports System.Drawing.Bitmap
+Imports System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+
+
+Public Class RectangleForm
+
+    Public cropPen As Pen
+    Private Ips As Integer
+    Private StartLoc As Point
+    Private Sizer As Size
+
+    Private Sub RectangleForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Focus is taken so that KeyDown receives the cancel keys.
+        BringToFront()
+        Me.Select()
+    End Sub
+
+    Private Sub RectangleForm_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        ' All four keys restart the detector timer, close the viewer and close this overlay.
+        If e.KeyCode = Keys.Escape Then
+            MainForm.TimerDetector.Start()
+            PrintScreenForm.Close()
+            Close()
+        ElseIf e.KeyCode = Keys.W Then
+            MainForm.TimerDetector.Start()
+            PrintScreenForm.Close()
+            Close()
+        ElseIf e.KeyCode = Keys.LWin Then
+            MainForm.TimerDetector.Start()
+            PrintScreenForm.Close()
+            Close()
+        ElseIf e.KeyCode = Keys.RWin Then
+            MainForm.TimerDetector.Start()
+            PrintScreenForm.Close()
+            Close()
+        End If
+    End Sub
+
+    Private Sub RectangleForm_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
+        ' The outline is drawn only while Ips is -1, and MouseUp resets it to 0.
+        If Ips = -1 Then
+            Sizer = New Size(Val(e.X - StartLoc.X),
+                             Val(e.Y - StartLoc.Y))
+            Try
+                Refresh()
+                Dim g As Graphics = Me.CreateGraphics
+                cropPen = New Pen(Brushes.Red, 0.5)
+                cropPen.DashStyle = Drawing2D.DashStyle.Solid
+                g.DrawRectangle(cropPen, StartLoc.X, StartLoc.Y, Sizer.Width, Sizer.Height)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, " Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
+        End If
+    End Sub
+
+    Private Sub RectangleForm_MouseUp(sender As Object, e As MouseEventArgs) Handles Me.MouseUp
+        Ips = 0
+        If Not (BackgroundImage Is Nothing) Then
+            ' Dragging up or left gives a negative width or height, so such a drag, or one of a
+            ' pixel or less, captures nothing.
+            If Sizer.Width > 1 And Sizer.Height > 1 Then
+                ' Repainting erases the red outline, which CreateGraphics drew without persisting,
+                ' before the screen area is copied.
+                Refresh()
+                Dim bmp As New Bitmap(Sizer.Width, Sizer.Height)
+                Dim ig As Graphics = Graphics.FromImage(bmp)
+                ig.CopyFromScreen(New Point(StartLoc.X, StartLoc.Y),
+                                  New Point(0, 0), New Size(Sizer.Width,
+                                                              Sizer.Height))
+                PrintScreenForm.pbMain.Image = bmp
+                SetParametres()
+            End If
+        End If
+    End Sub
+
+    Public Sub SetParametres()
+        'Parametres
+
+        Dim screenSize As New Size(My.Computer.Screen.Bounds.Width, My.Computer.Screen.Bounds.Height)
+        Dim imageSize As New Size(PrintScreenForm.pbMain.Image.Size.Width, PrintScreenForm.pbMain.Image.Size.Height)
+
+        'Image > Screen
+        If imageSize.Width > Val(screenSize.Width - 200) Or imageSize.Height > Val(screenSize.Height - 200) Then
+            If screenSize.Height > screenSize.Width Then
+                Dim Width As Integer = Val(screenSize.Width - 200)
+                ' The viewer's size is chosen by the screen's orientation, not the image's. On
+                ' 1920x1080 an image of 1900x1000 gives Height 880 and Width 1.9 * 880 = 1672.
+                Dim Height As Integer = Val(imageSize.Height / imageSize.Width) * Val(Width)
+                PrintScreenForm.Size = New Size(Width, Height)
+            ElseIf screenSize.Height = screenSize.Width Then
+                PrintScreenForm.Size = New Size(Val(screenSize.Width - 200), Val(screenSize.Height - 200))
+            ElseIf screenSize.Height < screenSize.Width Then
+                Dim Height As Integer = Val(screenSize.Height - 200)
+                Dim Width As Integer = Val(imageSize.Width / imageSize.Height) * Val(Height)
+                PrintScreenForm.Size = New Size(Width, Height)
+            End If
+        Else
+            ' An image that fits within the 200-pixel margin sets the viewer to its own size.
+            PrintScreenForm.Size = New Size(imageSize)
+        End If
+
+        PrintScreenForm.Show()
+        Me.Hide()
+    End Sub
+
+End Class
