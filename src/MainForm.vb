@@ -16,6 +16,29 @@ Public Class MainForm
         chkStartup.Checked = My.Settings.WinStartup
         radioRectangle.Checked = (My.Settings.PrintMode = "Rectangle")
         radioFullScreen.Checked = (My.Settings.PrintMode = "FullScreen")
+        TimerDetector.Start()
+    End Sub
+
+    'The Print Screen key puts the screen's picture on the clipboard
+    Private Sub TimerDetector_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerDetector.Tick
+        If My.Computer.Clipboard.ContainsImage() Then
+            TimerDetector.Stop()
+            My.Computer.Clipboard.Clear()
+            My.Computer.Audio.Play(My.Resources.screenshot, AudioPlayMode.Background)
+
+            Dim Screenshot As New Bitmap(My.Computer.Screen.Bounds.Width, My.Computer.Screen.Bounds.Height)
+            Graphics.FromImage(Screenshot).CopyFromScreen(My.Computer.Screen.Bounds.Location, New Point(0, 0), Screenshot.Size)
+            'The overlay covers the screen with it, since it copies from the screen at its own coordinates
+            RectangleForm.BackgroundImage = Screenshot
+            RectangleForm.Bounds = My.Computer.Screen.Bounds
+
+            If radioFullScreen.Checked Then
+                PrintScreenForm.pbMain.Image = Screenshot
+                RectangleForm.SetParametres()
+            Else
+                RectangleForm.Show()
+            End If
+        End If
     End Sub
 
     'My.Application saves the settings at shutdown

@@ -1,0 +1,39 @@
+Public Class DetectorTests
+
+    <Fact>
+    Public Sub OnlyAnImageOnTheClipboardOpensTheOverlayOverTheFrozenScreen()
+        Clipboard.Clear()
+        With My.MyProject.Forms
+            .MainForm.Show()
+            .MainForm.radioRectangle.Checked = True
+            Pump.Until(Function() False, 1.5)
+            Assert.False(.RectangleForm.Visible Or .PrintScreenForm.Visible)
+            Assert.True(.MainForm.TimerDetector.Enabled)
+
+            Clipboard.SetImage(New Bitmap(8, 8))
+            Assert.True(Pump.Until(Function() .RectangleForm.Visible))
+            Assert.False(.MainForm.TimerDetector.Enabled)
+            Assert.False(Clipboard.ContainsImage())
+            Assert.Equal(Screen.PrimaryScreen.Bounds, .RectangleForm.Bounds)
+            Dim Corner As Point = .MainForm.PointToScreen(New Point(3, 3))
+            Assert.Equal(.MainForm.BackColor.ToArgb(), CType(.RectangleForm.BackgroundImage, Bitmap).GetPixel(Corner.X, Corner.Y).ToArgb())
+            .RectangleForm.Close()
+            .MainForm.Close()
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub InFullScreenModeAnImageOnTheClipboardOpensTheViewerWithTheWholeScreen()
+        With My.MyProject.Forms
+            .MainForm.Show()
+            .MainForm.radioFullScreen.Checked = True
+            Clipboard.SetImage(New Bitmap(8, 8))
+            Assert.True(Pump.Until(Function() .PrintScreenForm.Visible))
+            Assert.Equal(Screen.PrimaryScreen.Bounds.Size, .PrintScreenForm.pbMain.Image.Size)
+            Assert.Equal(Screen.PrimaryScreen.Bounds.Height - 200, .PrintScreenForm.Height)
+            .PrintScreenForm.Close()
+            .MainForm.Close()
+        End With
+    End Sub
+
+End Class
