@@ -38,6 +38,11 @@ Public Class RectangleForm
         End If
     End Sub
 
+    Private Sub RectangleForm_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
+        Ips = -1
+        StartLoc = e.Location
+    End Sub
+
     Private Sub RectangleForm_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
         ' The outline is drawn only while Ips is -1, and MouseUp resets it to 0.
         If Ips = -1 Then

@@ -6,12 +6,12 @@ Public Class DetectorTests
         With My.MyProject.Forms
             .MainForm.Show()
             .MainForm.radioRectangle.Checked = True
-            Pump.Until(Function() False, 1.5)
+            Pump(Function() False, 1.5)
             Assert.False(.RectangleForm.Visible Or .PrintScreenForm.Visible)
             Assert.True(.MainForm.TimerDetector.Enabled)
 
             Clipboard.SetImage(New Bitmap(8, 8))
-            Assert.True(Pump.Until(Function() .RectangleForm.Visible))
+            Assert.True(Pump(Function() .RectangleForm.Visible))
             Assert.False(.MainForm.TimerDetector.Enabled)
             Assert.False(Clipboard.ContainsImage())
             Assert.Equal(Screen.PrimaryScreen.Bounds, .RectangleForm.Bounds)
@@ -28,7 +28,7 @@ Public Class DetectorTests
             .MainForm.Show()
             .MainForm.radioFullScreen.Checked = True
             Clipboard.SetImage(New Bitmap(8, 8))
-            Assert.True(Pump.Until(Function() .PrintScreenForm.Visible))
+            Assert.True(Pump(Function() .PrintScreenForm.Visible))
             Assert.Equal(Screen.PrimaryScreen.Bounds.Size, .PrintScreenForm.pbMain.Image.Size)
             Assert.Equal(Screen.PrimaryScreen.Bounds.Height - 200, .PrintScreenForm.Height)
             .PrintScreenForm.Close()

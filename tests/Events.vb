@@ -1,0 +1,18 @@
+Module Events
+
+    'Lets Windows Forms raise its events, as the program's message loop does, until Done or the seconds pass
+    Function Pump(Done As Func(Of Boolean), Optional Seconds As Double = 5) As Boolean
+        Dim Limit As Date = Now.AddSeconds(Seconds)
+        Do Until Done() OrElse Now > Limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Return Done()
+    End Function
+
+    'Raises a control's event through its protected On method, as Windows Forms does for the mouse and keys
+    Sub Raise(Target As Control, OnEvent As String, Args As EventArgs)
+        Target.GetType().GetMethod(OnEvent, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Target, {Args})
+    End Sub
+
+End Module
