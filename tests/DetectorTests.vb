@@ -5,13 +5,12 @@ Public Class DetectorTests
         Clipboard.Clear()
         With My.MyProject.Forms
             .MainForm.Show()
-            .MainForm.radioRectangle.Checked = True
             Pump(Function() False, 1.5)
             Assert.False(.RectangleForm.Visible Or .PrintScreenForm.Visible)
             Assert.True(.MainForm.TimerDetector.Enabled)
 
-            Clipboard.SetImage(New Bitmap(8, 8))
-            Assert.True(Pump(Function() .RectangleForm.Visible))
+            Assert.True(Capture(False))
+            Assert.True(.RectangleForm.Visible)
             Assert.False(.MainForm.TimerDetector.Enabled)
             Assert.False(Clipboard.ContainsImage())
             Assert.Equal(Screen.PrimaryScreen.Bounds, .RectangleForm.Bounds)
@@ -25,10 +24,8 @@ Public Class DetectorTests
     <Fact>
     Public Sub InFullScreenModeAnImageOnTheClipboardOpensTheViewerWithTheWholeScreen()
         With My.MyProject.Forms
-            .MainForm.Show()
-            .MainForm.radioFullScreen.Checked = True
-            Clipboard.SetImage(New Bitmap(8, 8))
-            Assert.True(Pump(Function() .PrintScreenForm.Visible))
+            Assert.True(Capture(True))
+            Assert.True(.PrintScreenForm.Visible)
             Assert.Equal(Screen.PrimaryScreen.Bounds.Size, .PrintScreenForm.pbMain.Image.Size)
             Assert.Equal(Screen.PrimaryScreen.Bounds.Height - 200, .PrintScreenForm.Height)
             .PrintScreenForm.Close()

@@ -10,6 +10,18 @@ Module Events
         Return Done()
     End Function
 
+    'Puts an image on the clipboard, as the Print Screen key does, with the main window open in that mode,
+    'until the detector opens the overlay or the viewer
+    Function Capture(FullScreen As Boolean) As Boolean
+        With My.MyProject.Forms
+            .MainForm.Show()
+            .MainForm.radioFullScreen.Checked = FullScreen
+            .MainForm.radioRectangle.Checked = Not FullScreen
+            Clipboard.SetImage(New Bitmap(8, 8))
+            Return Pump(Function() .RectangleForm.Visible Or .PrintScreenForm.Visible)
+        End With
+    End Function
+
     'Raises a control's event through its protected On method, as Windows Forms does for the mouse and keys
     Sub Raise(Target As Control, OnEvent As String, Args As EventArgs)
         Target.GetType().GetMethod(OnEvent, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Target, {Args})

@@ -1,15 +1,5 @@
 Public Class SelectionTests
 
-    'A capture in Rectangle mode, as the detector opens it
-    Private Sub Capture()
-        With My.MyProject.Forms
-            .MainForm.Show()
-            .MainForm.radioRectangle.Checked = True
-            Clipboard.SetImage(New Bitmap(8, 8))
-            Assert.True(Pump(Function() .RectangleForm.Visible))
-        End With
-    End Sub
-
     Private Sub Drag(FromX As Integer, FromY As Integer, ToX As Integer, ToY As Integer)
         Dim Overlay As RectangleForm = My.MyProject.Forms.RectangleForm
         Raise(Overlay, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, FromX, FromY, 0))
@@ -19,7 +9,7 @@ Public Class SelectionTests
 
     <Fact>
     Public Sub ADragRightAndDownShowsThatRegionInTheViewer()
-        Capture()
+        Assert.True(Capture(False))
         With My.MyProject.Forms
             Drag(300, 250, 100, 100)
             Drag(100, 100, 101, 101)
@@ -49,7 +39,7 @@ Public Class SelectionTests
     <Fact>
     Public Sub EscWAndTheWindowsKeysCloseTheOverlayAndResumeTheDetector()
         For Each Key In {Keys.Escape, Keys.W, Keys.LWin, Keys.RWin}
-            Capture()
+            Assert.True(Capture(False))
             With My.MyProject.Forms
                 Raise(.RectangleForm, "OnKeyDown", New KeyEventArgs(Key))
                 Assert.False(.RectangleForm.Visible Or .PrintScreenForm.Visible)
@@ -61,7 +51,7 @@ Public Class SelectionTests
 
     <Fact>
     Public Sub NewSelectsAnotherRegionAndCancelClosesTheViewer()
-        Capture()
+        Assert.True(Capture(False))
         With My.MyProject.Forms
             Drag(100, 100, 300, 250)
             Raise(.PrintScreenForm.btnNew, "OnClick", EventArgs.Empty)
