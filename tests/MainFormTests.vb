@@ -1,5 +1,3 @@
-Imports Microsoft.Win32
-
 Public Class MainFormTests
 
     <Fact>
