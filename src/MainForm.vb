@@ -27,7 +27,9 @@ Public Class MainForm
             My.Computer.Audio.Play(My.Resources.screenshot, AudioPlayMode.Background)
 
             Dim Screenshot As New Bitmap(My.Computer.Screen.Bounds.Width, My.Computer.Screen.Bounds.Height)
-            Graphics.FromImage(Screenshot).CopyFromScreen(My.Computer.Screen.Bounds.Location, New Point(0, 0), Screenshot.Size)
+            Using Copier As Graphics = Graphics.FromImage(Screenshot)
+                Copier.CopyFromScreen(My.Computer.Screen.Bounds.Location, New Point(0, 0), Screenshot.Size)
+            End Using
             'The overlay covers the screen with it, since it copies from the screen at its own coordinates
             RectangleForm.BackgroundImage = Screenshot
             RectangleForm.Bounds = My.Computer.Screen.Bounds

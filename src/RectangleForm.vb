@@ -54,6 +54,8 @@ Public Class RectangleForm
                 cropPen = New Pen(Brushes.Red, 0.5)
                 cropPen.DashStyle = Drawing2D.DashStyle.Solid
                 g.DrawRectangle(cropPen, StartLoc.X, StartLoc.Y, Sizer.Width, Sizer.Height)
+                cropPen.Dispose()
+                g.Dispose()
             Catch ex As Exception
                 MessageBox.Show(ex.Message, " Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -74,6 +76,7 @@ Public Class RectangleForm
                 ig.CopyFromScreen(New Point(StartLoc.X, StartLoc.Y),
                                   New Point(0, 0), New Size(Sizer.Width,
                                                               Sizer.Height))
+                ig.Dispose()
                 PrintScreenForm.pbMain.Image = bmp
                 SetParametres()
             End If
