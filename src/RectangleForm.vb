@@ -92,15 +92,15 @@ Public Class RectangleForm
         'Image > Screen
         If imageSize.Width > Val(screenSize.Width - 200) Or imageSize.Height > Val(screenSize.Height - 200) Then
             If screenSize.Height > screenSize.Width Then
-                Dim Width As Integer = Val(screenSize.Width - 200)
-                ' The viewer's size is chosen by the screen's orientation, not the image's. On
-                ' 1920x1080 an image of 1900x1000 gives Height 880 and Width 1.9 * 880 = 1672.
+                Dim Width As Integer = Math.Min(Val(screenSize.Width - 200), Val(imageSize.Width / imageSize.Height) * Val(screenSize.Height - 200))
+                ' The branch is chosen by the screen's orientation; the size keeps the image's proportions within
+                ' both margins. On 1920x1080 an image of 1900x1000 gives Height 880 and Width 1.9 * 880 = 1672.
                 Dim Height As Integer = Val(imageSize.Height / imageSize.Width) * Val(Width)
                 PrintScreenForm.Size = New Size(Width, Height)
             ElseIf screenSize.Height = screenSize.Width Then
                 PrintScreenForm.Size = New Size(Val(screenSize.Width - 200), Val(screenSize.Height - 200))
             ElseIf screenSize.Height < screenSize.Width Then
-                Dim Height As Integer = Val(screenSize.Height - 200)
+                Dim Height As Integer = Math.Min(Val(screenSize.Height - 200), Val(imageSize.Height / imageSize.Width) * Val(screenSize.Width - 200))
                 Dim Width As Integer = Val(imageSize.Width / imageSize.Height) * Val(Height)
                 PrintScreenForm.Size = New Size(Width, Height)
             End If

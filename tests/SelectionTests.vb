@@ -16,6 +16,7 @@ Public Class SelectionTests
             Assert.False(.PrintScreenForm.Visible)
 
             Drag(100, 100, 300, 250)
+            Assert.Throws(Of ArgumentException)(Function() .RectangleForm.cropPen.Width)
             Assert.True(.PrintScreenForm.Visible)
             Assert.False(.RectangleForm.Visible)
             Assert.Equal(New Size(200, 150), .PrintScreenForm.Size)
@@ -29,8 +30,8 @@ Public Class SelectionTests
             Dim Bounds As Rectangle = Screen.PrimaryScreen.Bounds
             .RectangleForm.Show()
             Drag(0, 0, Bounds.Width - 1, Bounds.Height / 2)
-            Assert.Equal(Bounds.Height - 200, .PrintScreenForm.Height)
-            Assert.Equal(CInt((Bounds.Width - 1) / (Bounds.Height / 2) * (Bounds.Height - 200)), .PrintScreenForm.Width)
+            Assert.InRange(.PrintScreenForm.Width, Bounds.Width - 201, Bounds.Width - 200)
+            Assert.Equal(CInt(Bounds.Height / 2 / (Bounds.Width - 1) * (Bounds.Width - 200)), .PrintScreenForm.Height)
             .PrintScreenForm.Close()
             .MainForm.Close()
         End With
