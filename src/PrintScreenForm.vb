@@ -84,7 +84,7 @@ Public Class PrintScreenForm
 
         ' quality is a Long so the 64-bit EncoderParameter constructor is used.
         Dim qualityParam As New System.Drawing.Imaging.EncoderParameter(System.Drawing.Imaging.Encoder.Quality, quality)
-        Dim jpegCodec As System.Drawing.Imaging.ImageCodecInfo = GetEncodetInfo("image/jpeg")
+        Dim jpegCodec As System.Drawing.Imaging.ImageCodecInfo = GetEncoderInfo("image/jpeg")
 
         Dim encoderParams As New System.Drawing.Imaging.EncoderParameters(1)
         encoderParams.Param(0) = qualityParam
@@ -93,7 +93,7 @@ Public Class PrintScreenForm
     End Sub
 
     'J.P.G Format
-    Private Function GetEncodetInfo(ByVal mimeType As String) As Imaging.ImageCodecInfo
+    Private Function GetEncoderInfo(ByVal mimeType As String) As Imaging.ImageCodecInfo
         Dim j As Integer
         Dim encoders As Imaging.ImageCodecInfo()
         encoders = Imaging.ImageCodecInfo.GetImageEncoders

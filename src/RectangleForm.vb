@@ -7,7 +7,7 @@ Imports System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
 Public Class RectangleForm
 
     Public cropPen As Pen
-    Private Ips As Integer
+    Private Dragging As Integer
     Private StartLoc As Point
     Private Sizer As Size
 
@@ -39,13 +39,13 @@ Public Class RectangleForm
     End Sub
 
     Private Sub RectangleForm_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
-        Ips = -1
+        Dragging = -1
         StartLoc = e.Location
     End Sub
 
     Private Sub RectangleForm_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
-        ' The outline is drawn only while Ips is -1, and MouseUp resets it to 0.
-        If Ips = -1 Then
+        ' The outline is drawn only while Dragging is -1, and MouseUp resets it to 0.
+        If Dragging = -1 Then
             Sizer = New Size(Val(e.X - StartLoc.X),
                              Val(e.Y - StartLoc.Y))
             Try
@@ -63,7 +63,7 @@ Public Class RectangleForm
     End Sub
 
     Private Sub RectangleForm_MouseUp(sender As Object, e As MouseEventArgs) Handles Me.MouseUp
-        Ips = 0
+        Dragging = 0
         If Not (BackgroundImage Is Nothing) Then
             ' Dragging up or left gives a negative width or height, so such a drag, or one of a
             ' pixel or less, captures nothing.
