@@ -46,8 +46,7 @@ Public Class RectangleForm
     Private Sub RectangleForm_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
         ' The outline is drawn only while Dragging is -1, and MouseUp resets it to 0.
         If Dragging = -1 Then
-            Sizer = New Size(Val(e.X - StartLoc.X),
-                             Val(e.Y - StartLoc.Y))
+            Sizer = New Size(e.X - StartLoc.X, e.Y - StartLoc.Y)
             Try
                 Refresh()
                 Dim g As Graphics = Me.CreateGraphics
@@ -73,9 +72,7 @@ Public Class RectangleForm
                 Refresh()
                 Dim bmp As New Bitmap(Sizer.Width, Sizer.Height)
                 Dim ig As Graphics = Graphics.FromImage(bmp)
-                ig.CopyFromScreen(New Point(StartLoc.X, StartLoc.Y),
-                                  New Point(0, 0), New Size(Sizer.Width,
-                                                              Sizer.Height))
+                ig.CopyFromScreen(StartLoc, New Point(0, 0), Sizer)
                 ig.Dispose()
                 PrintScreenForm.pbMain.Image = bmp
                 SetParametres()
@@ -86,27 +83,27 @@ Public Class RectangleForm
     Public Sub SetParametres()
         'Parametres
 
-        Dim screenSize As New Size(My.Computer.Screen.Bounds.Width, My.Computer.Screen.Bounds.Height)
-        Dim imageSize As New Size(PrintScreenForm.pbMain.Image.Size.Width, PrintScreenForm.pbMain.Image.Size.Height)
+        Dim screenSize As Size = My.Computer.Screen.Bounds.Size
+        Dim imageSize As Size = PrintScreenForm.pbMain.Image.Size
 
         'Image > Screen
-        If imageSize.Width > Val(screenSize.Width - 200) Or imageSize.Height > Val(screenSize.Height - 200) Then
+        If imageSize.Width > screenSize.Width - 200 Or imageSize.Height > screenSize.Height - 200 Then
             If screenSize.Height > screenSize.Width Then
-                Dim Width As Integer = Math.Min(Val(screenSize.Width - 200), Val(imageSize.Width / imageSize.Height) * Val(screenSize.Height - 200))
+                Dim Width As Integer = Math.Min(screenSize.Width - 200, imageSize.Width / imageSize.Height * (screenSize.Height - 200))
                 ' The branch is chosen by the screen's orientation; the size keeps the image's proportions within
                 ' both margins. On 1920x1080 an image of 1900x1000 gives Height 880 and Width 1.9 * 880 = 1672.
-                Dim Height As Integer = Val(imageSize.Height / imageSize.Width) * Val(Width)
+                Dim Height As Integer = imageSize.Height / imageSize.Width * Width
                 PrintScreenForm.Size = New Size(Width, Height)
             ElseIf screenSize.Height = screenSize.Width Then
-                PrintScreenForm.Size = New Size(Val(screenSize.Width - 200), Val(screenSize.Height - 200))
+                PrintScreenForm.Size = New Size(screenSize.Width - 200, screenSize.Height - 200)
             ElseIf screenSize.Height < screenSize.Width Then
-                Dim Height As Integer = Math.Min(Val(screenSize.Height - 200), Val(imageSize.Height / imageSize.Width) * Val(screenSize.Width - 200))
-                Dim Width As Integer = Val(imageSize.Width / imageSize.Height) * Val(Height)
+                Dim Height As Integer = Math.Min(screenSize.Height - 200, imageSize.Height / imageSize.Width * (screenSize.Width - 200))
+                Dim Width As Integer = imageSize.Width / imageSize.Height * Height
                 PrintScreenForm.Size = New Size(Width, Height)
             End If
         Else
             ' An image that fits within the 200-pixel margin sets the viewer to its own size.
-            PrintScreenForm.Size = New Size(imageSize)
+            PrintScreenForm.Size = imageSize
         End If
 
         PrintScreenForm.Show()
