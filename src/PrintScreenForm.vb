@@ -18,7 +18,7 @@ Public Class PrintScreenForm
     'Cancel
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        Print_Screen_Pro.MainForm.TimerDetector.Start()
+        MainForm.TimerDetector.Start()
         Me.Close()
     End Sub
 
@@ -47,7 +47,7 @@ Public Class PrintScreenForm
                 'Now saving the image
                 Me.pbMain.Image.Save(ScreenshotPath)
                 ' Watching for captures resumes only after a successful save.
-                Print_Screen_Pro.MainForm.TimerDetector.Start()
+                MainForm.TimerDetector.Start()
                 Close()
             End If
 
@@ -60,7 +60,7 @@ Public Class PrintScreenForm
 
             Else
                 SavePics(ScreenshotPath, Me.pbMain.Image, MainForm.tbQuality.Value)
-                Print_Screen_Pro.MainForm.TimerDetector.Start()
+                MainForm.TimerDetector.Start()
                 Close()
             End If
         End If
